@@ -59,6 +59,7 @@ Public Class Form1
         ToggleScreenSaverActive(True)
         act = False
         Label2.Text = "screensaver = active"
+        NotifyIcon1.Visible = False
 
     End Sub
 
