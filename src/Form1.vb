@@ -6,7 +6,7 @@ Public Class Form1
     ''' True while this program has the screen saver switched off; Load sets it and Button1 flips
     ''' it.
     ''' </summary>
-    Dim act As Boolean
+    Dim screenSaverOff As Boolean
 
     Private Declare Function SystemParametersInfo Lib "user32" _
     Alias "SystemParametersInfoA" (ByVal uAction As Integer, _
@@ -27,19 +27,19 @@ Public Class Form1
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' act True means the saver is off now, so this branch turns it back on.
-        If act = True Then
+        ' The saver is off now, so this branch turns it back on.
+        If screenSaverOff = True Then
             ToggleScreenSaverActive(True)
             PictureBox1.Image = My.Resources.favicon21
-            act = False
+            screenSaverOff = False
             Label2.Text = "screensaver = active"
             NotifyIcon1.Icon = My.Resources.favicon2
             Me.Icon = My.Resources.favicon2
-        ElseIf act = False Then
+        ElseIf screenSaverOff = False Then
             NotifyIcon1.Icon = My.Resources.favicon43
             Me.Icon = My.Resources.favicon43
             ToggleScreenSaverActive(False)
-            act = True
+            screenSaverOff = True
             Label2.Text = "screensaver = not active"
             PictureBox1.Image = My.Resources.animated_favicon1
 
@@ -55,9 +55,9 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Runs on every close whatever act holds, so a normal exit turns the saver back on.
+        ' Runs on every close whatever screenSaverOff holds, so a normal exit turns the saver back on.
         ToggleScreenSaverActive(True)
-        act = False
+        screenSaverOff = False
         Label2.Text = "screensaver = active"
         NotifyIcon1.Visible = False
 
@@ -71,7 +71,7 @@ Public Class Form1
         NotifyIcon1.Icon = My.Resources.favicon43
         Me.Icon = My.Resources.favicon43
         ToggleScreenSaverActive(False)
-        act = True
+        screenSaverOff = True
         Label2.Text = "screensaver = not active"
         PictureBox1.Image = My.Resources.animated_favicon1
 
