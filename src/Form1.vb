@@ -18,12 +18,8 @@ Public Class Form1
     ''' Returns True when the call reports success.
     ''' </summary>
     Public Function ToggleScreenSaverActive(ByVal Active As Boolean) As Boolean
-        Dim lActive As Long
-        lActive = IIf(Active, 1, 0)
-        Dim Tmp As Long
-        Tmp = SystemParametersInfo(SPI_SETSCREENSAVEACTIVE, lActive, _
-        0&, 0&)
-        ToggleScreenSaverActive = Tmp > 0
+        ToggleScreenSaverActive = SystemParametersInfo(SPI_SETSCREENSAVEACTIVE, IIf(Active, 1, 0), _
+        0, 0) > 0
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
